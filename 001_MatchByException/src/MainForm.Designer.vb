@@ -50,6 +50,11 @@ Partial Class MainForm
         Me.WeightClassID = New System.Windows.Forms.DataGridViewComboBoxColumn
         Me.RateAmount = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ServiceDate = New System.Windows.Forms.DataGridViewTextBoxColumn
+        '
+        'bsLookups
+        '
+        Me.bsLookups.DataSource = Me.LookupsData
+        Me.bsLookups.Position = 0
         Me.tsMain.SuspendLayout()
         CType(Me.dgvServices, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ServiceTypeBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -106,12 +111,6 @@ Partial Class MainForm
         '
         Me.ServiceTypeBindingSource.DataMember = "ServiceType"
         Me.ServiceTypeBindingSource.DataSource = Me.bsLookups
-        Me.ServiceTypeBindingSource.Sort = "ServiceTypeDesc"
-        '
-        'bsLookups
-        '
-        Me.bsLookups.DataSource = Me.LookupsData
-        Me.bsLookups.Position = 0
         '
         'LookupsData
         '
@@ -122,25 +121,21 @@ Partial Class MainForm
         '
         Me.CustomerBindingSource.DataMember = "Customer"
         Me.CustomerBindingSource.DataSource = Me.bsLookups
-        Me.CustomerBindingSource.Sort = "CustomerName"
         '
         'SubLocationBindingSource
         '
         Me.SubLocationBindingSource.DataMember = "SubLocation"
         Me.SubLocationBindingSource.DataSource = Me.bsLookups
-        Me.SubLocationBindingSource.Sort = "SubLocationDesc"
         '
         'ContainerSizeBindingSource
         '
         Me.ContainerSizeBindingSource.DataMember = "ContainerSize"
         Me.ContainerSizeBindingSource.DataSource = Me.bsLookups
-        Me.ContainerSizeBindingSource.Sort = "ContainerSizeID"
         '
         'WeightClassBindingSource
         '
         Me.WeightClassBindingSource.DataMember = "WeightClass"
         Me.WeightClassBindingSource.DataSource = Me.bsLookups
-        Me.WeightClassBindingSource.Sort = "WeightClassID"
         '
         'ServiceTypeTableAdapter
         '
@@ -270,6 +265,11 @@ Partial Class MainForm
         CType(Me.ContainerSizeBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.WeightClassBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.bsGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ServiceTypeBindingSource.Sort = "ServiceTypeDesc"
+        Me.CustomerBindingSource.Sort = "CustomerName"
+        Me.SubLocationBindingSource.Sort = "SubLocationDesc"
+        Me.ContainerSizeBindingSource.Sort = "ContainerSizeID"
+        Me.WeightClassBindingSource.Sort = "WeightClassID"
         Me.ssStatus.ResumeLayout(False)
         Me.ssStatus.PerformLayout()
         Me.ResumeLayout(False)
