@@ -99,7 +99,6 @@ Partial Class MainForm
         Me.dgvServices.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvServices.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvServices.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ServiceTypeID, Me.CustomerID, Me.DeliverySubLocationID, Me.ContainerSizeID, Me.WeightClassID, Me.RateAmount, Me.ServiceDate})
-        Me.dgvServices.DataSource = Me.bsGrid
         Me.dgvServices.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgvServices.Location = New System.Drawing.Point(0, 25)
         Me.dgvServices.MultiSelect = False

@@ -364,6 +364,9 @@ Public Class MainForm
             RetrieveServices(True)
             bsGrid.DataSource = mdtGrid
             bsGrid.ResetBindings(False)
+            ' The grid is bound once the list has its columns: Mono's grid matches its columns'
+            ' DataPropertyName only when its DataSource is set.
+            dgvServices.DataSource = bsGrid
         Catch ex As Exception
             HandleException(ex)
             ' Closing on a failed load still runs FormClosed, which disposes the connection if it

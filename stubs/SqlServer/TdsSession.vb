@@ -32,6 +32,8 @@ Friend Class TdsSession
 
     Public Sub New(ByVal client As TcpClient)
         moClient = client
+        ' Header and body go out as separate writes; without this each answer waits on a delayed ACK.
+        client.NoDelay = True
         moStream = client.GetStream()
     End Sub
 
