@@ -39,11 +39,9 @@ CONF
   kdb5_util create -s -r "$REALM" -P "$(head -c 24 /dev/urandom | base64)" > /dev/null 2>&1
   kadmin.local -q "addprinc -randkey $USER_NAME" > /dev/null 2>&1
   kadmin.local -q "ktadd -k $K/user.keytab $USER_NAME" > /dev/null 2>&1
-  # The client names the service by the host as it resolves it, then the instance.
-  for host in localhost "$HOST_NAME" "${HOST_NAME,,}" "${HOST_NAME^^}"; do
-    for instance in sqlexpress SQLEXPRESS SQLExpress; do
-      kadmin.local -q "addprinc -randkey MSSQLSvc/$host:$instance" > /dev/null 2>&1 || true
-    done
+  # SqlClient names the service by the host as it resolves it, then the instance, lower-cased.
+  for host in localhost "${HOST_NAME,,}"; do
+    kadmin.local -q "addprinc -randkey MSSQLSvc/$host:sqlexpress" > /dev/null 2>&1
   done
 fi
 if ! { [ -f "$K/kdc.pid" ] && kill -0 "$(cat "$K/kdc.pid")" 2> /dev/null; }; then

@@ -12,7 +12,10 @@ Imports System.Threading
 Module Program
     Friend Const InstanceName As String = "SQLEXPRESS"
     Friend Const ProductVersion As String = "9.00.1399.06"
-    Friend ServerName As String = Environment.MachineName.ToUpperInvariant()
+    ' The name the instance is reached by. Mono resolves this machine's own name to its network
+    ' interface addresses, never to loopback, where alone the stand-in listens; so it answers
+    ' with the loopback name.
+    Friend Const ServerName As String = "LOCALHOST"
     Friend Port As Integer
     Friend SaPassword As String
     Friend Catalog As Databases
