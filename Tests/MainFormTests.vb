@@ -1,3 +1,4 @@
+Imports System.IO
 Imports MatchByException
 
 ''' <summary>
@@ -68,6 +69,24 @@ Public Class MainFormTests
         Assert.True(moForm.Visible)
         Assert.Equal(0, GridTable.Rows.Count)
         Assert.Empty(moBoxes.Captions)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedLoadShowsTheErrorAndCloses()
+        Dim sFile As String = Path.Combine(Application.StartupPath, "..", "data", "RateSample.mdf")
+        File.Move(sFile, sFile & ".away")
+        ' A pooled connection would skip the login that is to fail.
+        SqlClient.SqlConnection.ClearAllPools()
+        Try
+            Dim failing As New MainForm
+            failing.Show()
+            Assert.True(PumpUntil(Function() failing.IsDisposed))
+            Assert.Equal({"Error encountered."}, moBoxes.Captions)
+        Finally
+            File.Move(sFile & ".away", sFile)
+            ' And the failed one would hold later logins back for a while.
+            SqlClient.SqlConnection.ClearAllPools()
+        End Try
     End Sub
 
     <Fact>

@@ -45,6 +45,8 @@ CONF
   done
 fi
 if ! { [ -f "$K/kdc.pid" ] && kill -0 "$(cat "$K/kdc.pid")" 2> /dev/null; }; then
-  krb5kdc -r "$REALM" -P "$K/kdc.pid"
+  setsid nohup krb5kdc -n -r "$REALM" > /dev/null 2>&1 < /dev/null &
+  echo $! > "$K/kdc.pid"
+  for i in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$KDC_PORT") 2> /dev/null && break; sleep 0.2; done
 fi
 kinit -k -t "$K/user.keytab" "$USER_NAME"
