@@ -51,11 +51,19 @@ Public Class MainFormTests
     End Sub
 
     ''' <summary>
-    ''' Sets a cell as a user's choice would, and gives back the row's error text and rate.
+    ''' Picks an item in a cell's lookup drop-down as a user does, or none, and leaves the cell;
+    ''' gives back the error text and rate of the row it went to (Mono's grid may move a new row).
     ''' </summary>
-    Private Function Choose(ByVal iRow As Integer, ByVal column As String, ByVal value As Object) As String
-        Dim row As DataGridViewRow = Grid.Rows(iRow)
-        row.Cells(column).Value = value
+    Private Function Choose(ByVal iRow As Integer, ByVal column As String, ByVal item As String) As String
+        Grid.CurrentCell = Grid.Rows(iRow).Cells(column)
+        Assert.True(Grid.BeginEdit(True))
+        Dim editor As ComboBox = DirectCast(Grid.EditingControl, ComboBox)
+        If item IsNot Nothing Then editor.SelectedIndex = editor.FindStringExact(item)
+        Application.DoEvents()
+        Grid.EndEdit()
+        Application.DoEvents()
+        Assert.False(Grid.IsCurrentCellInEditMode)
+        Dim row As DataGridViewRow = Grid.CurrentRow
         Return If(row.ErrorText <> String.Empty, row.ErrorText, CDec(row.Cells("RateAmount").Value).ToString("0.00"))
     End Function
 
@@ -101,10 +109,13 @@ Public Class MainFormTests
     <Fact>
     Public Sub ChangingARowShowsTheRateOfItsCustomerException()
         Retrieve()
+        ' Opening the drop-down and leaving it without a choice keeps the row's customer.
+        Assert.Equal("100.00", Choose(0, "CustomerID", Nothing))
+        Assert.Equal(2, Grid.Rows(0).Cells("CustomerID").Value)
         ' Row 1 is Baker's delivery at the general rate; Acme has its own, lower one.
-        Assert.Equal("85.00", Choose(0, "CustomerID", 1))
+        Assert.Equal("85.00", Choose(0, "CustomerID", "Acme Hauling"))
         Assert.Matches("^Retrieved Rate in [\d,]+ milliseconds, cumulative average [\d,]+ milliseconds$", Status)
-        Assert.Equal("100.00", Choose(0, "CustomerID", 3))
+        Assert.Equal("100.00", Choose(0, "CustomerID", "Coastal Freight"))
     End Sub
 
     <Fact>
@@ -112,13 +123,13 @@ Public Class MainFormTests
         Retrieve()
         ' Baker's heavy delivery takes the heavy rate; Acme's own rate and the heavy rate each
         ' name one criterion, so neither wins for Acme.
-        Assert.Equal("130.00", Choose(0, "WeightClassID", 3))
-        Assert.Equal("Multiple matching rates found (2 matches).", Choose(0, "CustomerID", 1))
-        Assert.Equal("No rate found.", Choose(0, "ServiceTypeID", 4))
+        Assert.Equal("130.00", Choose(0, "WeightClassID", "Heavy"))
+        Assert.Equal("Multiple matching rates found (2 matches).", Choose(0, "CustomerID", "Acme Hauling"))
+        Assert.Equal("No rate found.", Choose(0, "ServiceTypeID", "Inspection"))
         Assert.Equal(DBNull.Value, Grid.Rows(0).Cells("RateAmount").Value)
         ' Only Baker Supply has a swap rate.
-        Assert.Equal("No rate found.", Choose(0, "ServiceTypeID", 3))
-        Assert.Equal("90.00", Choose(0, "CustomerID", 2))
+        Assert.Equal("No rate found.", Choose(0, "ServiceTypeID", "Swap"))
+        Assert.Equal("90.00", Choose(0, "CustomerID", "Baker Supply"))
     End Sub
 
     <Fact>
@@ -126,11 +137,13 @@ Public Class MainFormTests
         ' Entering the grid's last row starts a new one, as a click there would.
         Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells("ServiceTypeID")
         Dim iRow As Integer = Grid.CurrentCell.RowIndex
-        Assert.Equal("Must specify a customer.", Choose(iRow, "ServiceTypeID", 2))
+        Assert.Equal("Must specify a customer.", Choose(iRow, "ServiceTypeID", "Pickup"))
         Assert.Equal(String.Empty, Status)
         Assert.Equal(Date.Today, CDate(Grid.Rows(iRow).Cells("ServiceDate").Value))
-        Assert.Equal("60.00", Choose(iRow, "CustomerID", 1))
-        Assert.Equal("Must specify a service type.", Choose(iRow, "ServiceTypeID", DBNull.Value))
+        Assert.Equal("60.00", Choose(iRow, "CustomerID", "Acme Hauling"))
+        ' The next new row is started from its customer.
+        Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells("CustomerID")
+        Assert.Equal("Must specify a service type.", Choose(Grid.CurrentCell.RowIndex, "CustomerID", "Baker Supply"))
     End Sub
 
     <Fact>

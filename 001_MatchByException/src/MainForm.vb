@@ -425,6 +425,28 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
+    ''' Handles the EditingControlShowing event for the dgvServices grid.
+    ''' </summary>
+    ''' <remarks>The lookup drop-down opens on the cell's own value.</remarks>
+    Private Sub dgvServices_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvServices.EditingControlShowing
+        If TypeOf e.Control Is ComboBox Then DirectCast(e.Control, ComboBox).SelectedValue = If(dgvServices.CurrentCell.Value, DBNull.Value)
+    End Sub
+
+    ''' <summary>
+    ''' Handles the DataError event for the dgvServices grid.
+    ''' </summary>
+    ''' <remarks>Where the grid parses a lookup drop-down's text instead of its value (Mono), the edit is
+    ''' cancelled and the ID chosen in the drop-down is set.</remarks>
+    Private Sub dgvServices_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvServices.DataError
+        Dim cbo As ComboBox = TryCast(dgvServices.EditingControl, ComboBox)
+        If cbo IsNot Nothing Then
+            Dim oValue As Object = cbo.SelectedValue
+            dgvServices.CancelEdit()
+            dgvServices.CurrentCell.Value = oValue
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Handles the Tick event for the retrieve timer.
     ''' </summary>
     Private Sub timRetrieve_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timRetrieve.Tick

@@ -2,7 +2,7 @@
 ' Server Resolution Protocol on UDP 127.0.0.1:1434, speaks TDS to System.Data.SqlClient on a
 ' loopback TCP port and hands the SQL on to SQLite, so an attached .mdf is a SQLite file. A stored
 ' procedure is the SQL text kept under its name in the attached database's Procedures table.
-' Started by stubs/start.sh as: SqlServer <tcp port> <sa password> <state folder>.
+' Started by stubs/run as: SqlServer <tcp port> <sa password> <state folder>.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
