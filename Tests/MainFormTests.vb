@@ -116,6 +116,27 @@ Public Class MainFormTests
         Assert.Equal("85.00", Choose(0, "CustomerID", "Acme Hauling"))
         Assert.Matches("^Retrieved Rate in [\d,]+ milliseconds, cumulative average [\d,]+ milliseconds$", Status)
         Assert.Equal("100.00", Choose(0, "CustomerID", "Coastal Freight"))
+        ' On a date before the standard rate the same row has the old one, not the rate cached
+        ' for its own date.
+        Grid.Rows(0).Cells("ServiceDate").Value = #6/1/1995#
+        Assert.Equal("95.00", CDec(Grid.Rows(0).Cells("RateAmount").Value).ToString("0.00"))
+    End Sub
+
+    <Fact>
+    Public Sub RowsChangedWhileARetrieveRunsGetTheirRates()
+        Retrieve()
+        Dim dDate As Date = #1/1/2001#
+        For iRetrieve As Integer = 1 To 10
+            Button("tsbRetrieve").PerformClick()
+            ' While the retrieve runs, each new date is a rate query of its own.
+            While Not Button("tsbRetrieve").Enabled
+                dDate = dDate.AddDays(1)
+                Grid.Rows(0).Cells("ServiceDate").Value = dDate
+                Application.DoEvents()
+            End While
+        Next
+        Assert.Equal("100.00", CDec(Grid.Rows(0).Cells("RateAmount").Value).ToString("0.00"))
+        Assert.Empty(moBoxes.Captions)
     End Sub
 
     <Fact>

@@ -12,8 +12,8 @@ Public Class MainForm
 
 #Region "Private Members"
     ''' <summary>
-    ''' The one connection opened at load, shared by the lookups, rate queries and the background
-    ''' retrieve.
+    ''' The connection opened at load, shared by the lookups and rate queries. Each retrieve runs on
+    ''' a copy of it.
     ''' </summary>
     Private mdbconn As SqlConnection
     ' The table for the spreadsheet that appears on screen.
@@ -57,7 +57,9 @@ Public Class MainForm
     ''' <param name="bEmpty">Boolean value to have the sp return data or not. Used only to optimize the initial load.</param>
     ''' <returns>Configured SqlCommand object.</returns>
     Private Function GetRetrieveCommand(ByVal bEmpty As Boolean) As SqlCommand
-        Dim cmd As New SqlCommand("up_RetrieveServices", mdbconn)
+        ' A copy of the connection, which Fill opens and closes itself, so that rate queries on
+        ' mdbconn can run on the UI thread while a retrieve runs in the background.
+        Dim cmd As New SqlCommand("up_RetrieveServices", DirectCast(DirectCast(mdbconn, ICloneable).Clone(), SqlConnection))
         cmd.CommandType = CommandType.StoredProcedure
         ' The retrieve may run long, so it gets the same 60 seconds as the connect timeout.
         cmd.CommandTimeout = mdbconn.ConnectionTimeout
@@ -83,10 +85,9 @@ Public Class MainForm
         If Not oServiceTypeID.HasValue Then Return New MoneyWithError("Must specify a service type.")
         ' Attempt to retrieve the specified rate from the internal application cache.
         Dim oVal As MoneyWithError = Nothing
-        ' The service date is not part of the key, so a rate cached for one date is returned for
-        ' every later row with the same customer, service, location, container and weight,
-        ' whatever its date.
-        Dim sCacheKey As String = GetRateCacheKey(oCustomerID.Value, oServiceTypeID.Value, oDelSubLocationID, oContainerSizeID, oWeightClassID)
+        ' The service date is part of the key, since a rate holds only between its effective and
+        ' expiration dates.
+        Dim sCacheKey As String = GetRateCacheKey(oCustomerID.Value, oServiceTypeID.Value, oDelSubLocationID, oContainerSizeID, oWeightClassID, oServiceDate)
         If Not moRateCache.TryGetValue(sCacheKey, oVal) Then
             ' Retrieve the value from the database, and put it in the cache.
             oVal = GetRateAmountFromDatabase(oCustomerID.Value, oServiceTypeID.Value, oDelSubLocationID, oContainerSizeID, oWeightClassID, oServiceDate)
@@ -173,10 +174,11 @@ Public Class MainForm
     ''' <param name="oDelSubLocationID">Optional ID of the delivery sublocation.</param>
     ''' <param name="oContainerSizeID">Optional ID of the container size.</param>
     ''' <param name="oWeightClassID">Optional ID of the weight class.</param>
+    ''' <param name="oServiceDate">Optional date of the service.</param>
     ''' <returns>The key.</returns>
-    Private Function GetRateCacheKey(ByVal iCustomerID As Int32, ByVal iServiceTypeID As Int32, ByVal oDelSubLocationID As Int32?, ByVal oContainerSizeID As Int32?, ByVal oWeightClassID As Int32?) As String
-        ' Missing IDs become "~" so a null never looks like a number. For example, customer 5,
-        ' service 2, no location, container 3 and weight 7 give "5-2-~-3-7".
+    Private Function GetRateCacheKey(ByVal iCustomerID As Int32, ByVal iServiceTypeID As Int32, ByVal oDelSubLocationID As Int32?, ByVal oContainerSizeID As Int32?, ByVal oWeightClassID As Int32?, ByVal oServiceDate As Date?) As String
+        ' Missing values become "~" so a null never looks like a number. For example, customer 5,
+        ' service 2, no location, container 3, weight 7 and no date give "5-2-~-3-7-~".
         Dim builder As New Text.StringBuilder
         builder.Append(iCustomerID)
         builder.Append("-")
@@ -196,6 +198,12 @@ Public Class MainForm
         builder.Append("-")
         If oWeightClassID.HasValue Then
             builder.Append(oWeightClassID)
+        Else
+            builder.Append("~")
+        End If
+        builder.Append("-")
+        If oServiceDate.HasValue Then
+            builder.Append(oServiceDate)
         Else
             builder.Append("~")
         End If
@@ -294,7 +302,7 @@ Public Class MainForm
             Me.Cursor = Cursors.AppStarting
             miRetrieveStart = Environment.TickCount
             ' The timer stays enabled until a finish method runs, which keeps the form open while
-            ' the worker uses mdbconn.
+            ' the worker runs.
             ThreadPool.QueueUserWorkItem(AddressOf InternalRetrieveServices)
         Catch ex As Exception
             HandleException(ex)
@@ -381,8 +389,8 @@ Public Class MainForm
     Private Sub dgvServices_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvServices.CellValueChanged
         Try
             ' Skipping the RateAmount column stops the writes below from re-entering this handler
-            ' without end. Writing ServiceDate does raise it again, but that second lookup is
-            ' answered from the cache. Row -1 is the header.
+            ' without end. Writing ServiceDate does raise it again, for a second lookup on that
+            ' date. Row -1 is the header.
             If e.RowIndex >= 0 AndAlso e.ColumnIndex <> dgvServices.Columns("RateAmount").Index Then
                 tsslStatus.Text = "Retrieving Rate..."
                 ' Get the current value from the database.

@@ -60,10 +60,12 @@ Public Class Form1
                 If optWinAuth.Checked Then
                     newContent.Append("Integrated Security=SSPI")
                 Else
-                    newContent.Append("User ID=")
-                    newContent.Append(txtLogin.Text)
-                    newContent.Append(";Password=")
-                    newContent.Append(txtPwd.Text)
+                    ' The builder quotes a login or password holding ; or quotes, and the quotes are
+                    ' doubled to keep the VB string literal whole.
+                    Dim login As New SqlConnectionStringBuilder
+                    login.UserID = txtLogin.Text
+                    login.Password = txtPwd.Text
+                    newContent.Append(login.ConnectionString.Replace("""", """"""))
                 End If
                 newContent.Append(content.Substring(grp.Index + grp.Length))
                 IO.File.WriteAllText(Application.StartupPath & "\MainForm.vb", newContent.ToString())
