@@ -99,7 +99,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub CloseClosesTheWindow()
-        Find(Of Button)(moForm, "Button2").PerformClick()
+        Find(Of Button)(moForm, "cmdClose").PerformClick()
         Assert.True(moForm.IsDisposed)
     End Sub
 End Class

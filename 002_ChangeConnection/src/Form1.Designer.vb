@@ -29,7 +29,7 @@ Partial Class Form1
         Me.Label4 = New System.Windows.Forms.Label
         Me.txtPwd = New System.Windows.Forms.TextBox
         Me.cmdInstall = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
+        Me.cmdClose = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -124,22 +124,22 @@ Partial Class Form1
         Me.cmdInstall.Text = "&Install"
         Me.cmdInstall.UseVisualStyleBackColor = True
         '
-        'Button2
+        'cmdClose
         '
-        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Button2.Location = New System.Drawing.Point(246, 250)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 6
-        Me.Button2.Text = "&Close"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.cmdClose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdClose.Location = New System.Drawing.Point(246, 250)
+        Me.cmdClose.Name = "cmdClose"
+        Me.cmdClose.Size = New System.Drawing.Size(75, 23)
+        Me.cmdClose.TabIndex = 6
+        Me.cmdClose.Text = "&Close"
+        Me.cmdClose.UseVisualStyleBackColor = True
         '
         'Form1
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(451, 282)
-        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.cmdClose)
         Me.Controls.Add(Me.cmdInstall)
         Me.Controls.Add(Me.txtPwd)
         Me.Controls.Add(Me.Label4)
@@ -168,6 +168,6 @@ Partial Class Form1
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtPwd As System.Windows.Forms.TextBox
     Friend WithEvents cmdInstall As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
 
 End Class

@@ -36,12 +36,12 @@ Public Class Form1
     Private Sub cmdInstall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdInstall.Click
         Try
             'attach database to new connection
-            Dim svrName As New Server(lstServers.SelectedItem.ToString)
+            Dim server As New Server(lstServers.SelectedItem.ToString)
             Dim files As New StringCollection
             files.Add(Application.StartupPath & "\data\RateSample.mdf")
             ' The database is attached before the source file is touched, so a failed attach
             ' leaves the file unchanged.
-            svrName.AttachDatabase("RateSample", files)
+            server.AttachDatabase("RateSample", files)
 
             'now modify code
             Dim reg As New Regex("SqlConnection\(""(?<c>.*?)""\)", RegexOptions.IgnoreCase)
@@ -55,7 +55,7 @@ Public Class Form1
                 ' the rest of the file is kept as is.
                 newContent.Append(content.Substring(0, grp.Index))
                 newContent.Append("Data Source=")
-                newContent.Append(svrName.Name)
+                newContent.Append(server.Name)
                 newContent.Append(";Database=RateSample;Connect Timeout=60;")
                 If optWinAuth.Checked Then
                     newContent.Append("Integrated Security=SSPI")
@@ -79,7 +79,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
 
