@@ -19,7 +19,7 @@ Public Class Form1
                 Dim verArray() As String = r("Version").ToString().Split("."c)
                 ' A version such as "9.00.1399.06" gives major 9, so only servers at 9 or above
                 ' are listed; rows with an empty version are skipped.
-                If verArray.Length > 0 AndAlso verArray(0).ToString.Length > 0 AndAlso CInt(verArray(0)) >= 9 Then
+                If verArray.Length > 0 AndAlso verArray(0).Length > 0 AndAlso CInt(verArray(0)) >= 9 Then
                     lstServers.Items.Add(r("Name"))
                 End If
             Next
